@@ -9,6 +9,7 @@ Public Class UpdateTests
     Private Const Taxonomy2016 As String = "Taxonomy2016.sql"
     Private Const Script2015 As String = "CREATE TABLE [Taxonomy2015Ran]([ID] [int] NULL)"
     Private Const Script2016 As String = "CREATE TABLE [Taxonomy2016Ran]([ID] [int] NULL)"
+    Private Const VersionRow As String = "Select [Version], [Major], [Minor] From [DatabaseVersion]"
     Private ReadOnly Server As StandIn
 
     Public Sub New(Server As StandIn)
@@ -19,7 +20,7 @@ Public Class UpdateTests
     Public Sub NewDatabaseIsBroughtTo20WithItsReferenceTables()
         Server.StartProgram("NewDatabase")
 
-        Assert.Equal(New Object() {"20.0.0", 20, 0}, Server.Query("NewDatabase", "Select [Version], [Major], [Minor] From [DatabaseVersion]"))
+        Assert.Equal(New Object() {"20.0.0", 20, 0}, Server.Query("NewDatabase", VersionRow))
         Assert.Equal(1L, Server.RowCount("NewDatabase", "DatabaseVersion"))
         Assert.Equal(267L, Server.RowCount("NewDatabase", "Cost - ProductOrActivityGroupFindAnnexure"))
         Assert.Equal(503L, Server.RowCount("NewDatabase", "Cost - ElementNameWithSchedule"))
@@ -33,7 +34,7 @@ Public Class UpdateTests
 
         Server.StartProgram("At16_1")
 
-        Assert.Equal(New Object() {"20.0.0", 20, 0}, Server.Query("At16_1", "Select [Version], [Major], [Minor] From [DatabaseVersion]"))
+        Assert.Equal(New Object() {"20.0.0", 20, 0}, Server.Query("At16_1", VersionRow))
         Assert.False(Server.Exists("At16_1", "FootNote"))
         Assert.False(Server.Exists("At16_1", "Cost - Taxonomy-FY15"))
     End Sub
@@ -44,7 +45,7 @@ Public Class UpdateTests
 
         Assert.True(Server.Exists("Taxonomy", "Taxonomy2015Ran"))
         Assert.True(Server.Exists("Taxonomy", "Taxonomy2016Ran"))
-        Assert.Equal(New Object() {"20.0.0", 20, 0}, Server.Query("Taxonomy", "Select [Version], [Major], [Minor] From [DatabaseVersion]"))
+        Assert.Equal(New Object() {"20.0.0", 20, 0}, Server.Query("Taxonomy", VersionRow))
     End Sub
 
     <Fact>
@@ -66,7 +67,7 @@ Public Class UpdateTests
         Server.StartProgram("At20_0", Taxonomy2015, Script2015, Taxonomy2016, Script2016)
         Assert.False(Server.Exists("At20_0", "Taxonomy2016Ran"))
         Assert.False(Server.Exists("At20_0", "Cost - Taxonomy-FY15"))
-        Assert.Equal(New Object() {"20.0.0", 20, 0}, Server.Query("At20_0", "Select [Version], [Major], [Minor] From [DatabaseVersion]"))
+        Assert.Equal(New Object() {"20.0.0", 20, 0}, Server.Query("At20_0", VersionRow))
     End Sub
 
     <Fact>
