@@ -35,13 +35,16 @@ Module TSql
             Case "SELECT"
                 SelectRows(Db, T, Reply, More)
                 Return
-            Case "INSERT", "UPDATE", "DELETE"
+            Case "INSERT"
                 ' With no column list an IDENTITY column numbers itself, as on SQL Server.
                 Dim i As Integer = If(Word(T, 1) = "INTO", 2, 1)
                 Dim Table As String = ObjectName(T, i)
-                If Word(T, 0) = "INSERT" AndAlso Word(T, i) = "VALUES" Then
+                If Word(T, i) = "VALUES" Then
                     T.InsertRange(i, Tokenize("([" & String.Join("],[", TableColumns(Db, Table, " WHERE pk = 0").Select(Function(Name) Name.Replace("]", "]]"))) & "])"))
                 End If
+                Reply.Done(&H10 Or More, Execute(Db, Translate(T)))
+                Return
+            Case "UPDATE", "DELETE"
                 Reply.Done(&H10 Or More, Execute(Db, Translate(T)))
                 Return
             Case "CREATE"
