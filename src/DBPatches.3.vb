@@ -249,7 +249,7 @@ Partial Module DBPatches
         On Error Resume Next
 
         DBUpdatestring = "Delete From [DatabaseVersion] "
-        DBUpdatestring = DBUpdatestring & vbCrLf & "Insert Into [DatabaseVersion] Values ('15.0.0',15,0,'TaxPro XBRL')"
+        DBUpdatestring = DBUpdatestring & vbCrLf & "Insert Into [DatabaseVersion] Values ('13.0.0',13,0,'TaxPro XBRL')"
         DBUpdateCommand = New SqlCommand(DBUpdatestring, cnTpForms)
         DBUpdateCommand.CommandTimeout = 0
         DBUpdateCommand.ExecuteNonQuery()

@@ -891,7 +891,7 @@ Partial Module DBPatches
         ' The INSERT has no column list, so its four values map by position. DatabaseVersion must
         ' have exactly four columns in this order, or the insert fails and, under Resume Next, the
         ' table is left empty after the delete.
-        DBUpdatestring &= vbNewLine & "Insert Into [DatabaseVersion] Values ('11.4.0',11,4,'TaxPro XBRL')"
+        DBUpdatestring &= vbNewLine & "Insert Into [DatabaseVersion] Values ('12.1.0',12,1,'TaxPro XBRL')"
         ' Runs even if every CREATE above failed, because errors are skipped rather than ending
         ' the procedure.
         DBUpdateCommand = New SqlCommand(DBUpdatestring, cnTpForms)

@@ -33,8 +33,7 @@ Module Startup
             End If
             If IsAbove(12, 2) Then UpdateDatabaseTo12_2_0()
             If IsAbove(12, 3) Then UpdateDatabaseTo12_3_0()
-            ' UpdateDatabaseTo13_0_0 stamps 15.0.0.
-            If IsAbove(15, 0) Then
+            If IsAbove(13, 0) Then
                 UpdateDatabaseTo13_0_0()
                 RunTaxonomyScript()
             End If

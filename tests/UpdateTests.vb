@@ -50,17 +50,22 @@ Public Class UpdateTests
 
     <Fact>
     Public Sub StepsRunOnlyAboveTheRecordedVersion()
-        ' 12.3.0 starts at step 15.0, not at 12.2.
+        ' 12.3.0 starts at step 13.0, not at 12.2.
         Server.Prepare("At12_3", AddressOf UpdateDatabaseTo12_3_0)
         Server.StartProgram("At12_3", Taxonomy2015, Script2015)
         Assert.True(Server.Exists("At12_3", "Taxonomy2015Ran"))
         Assert.False(Server.Exists("At12_3", "NotesBorrowingFY12 - NotesDetailsOfBorrowingFY12Summary"))
 
-        ' 15.0.0 (stamped by UpdateDatabaseTo13_0_0) does not run step 15.0 again, but runs 15.1.
-        Server.Prepare("At15_0", AddressOf UpdateDatabaseTo13_0_0)
-        Server.StartProgram("At15_0", Taxonomy2015, Script2015)
-        Assert.False(Server.Exists("At15_0", "Taxonomy2015Ran"))
-        Assert.Equal(486L, Server.RowCount("At15_0", "Cost - Taxonomy-FY15"))
+        ' Each step stamps its own version.
+        Server.Prepare("At12_1", AddressOf UpdateDatabaseTo12_1_0)
+        Assert.Equal(New Object() {"12.1.0", 12, 1}, Server.Query("At12_1", VersionRow))
+
+        ' 13.0.0 does not run step 13.0 again, but runs 15.1.
+        Server.Prepare("At13_0", AddressOf UpdateDatabaseTo13_0_0)
+        Assert.Equal(New Object() {"13.0.0", 13, 0}, Server.Query("At13_0", VersionRow))
+        Server.StartProgram("At13_0", Taxonomy2015, Script2015)
+        Assert.False(Server.Exists("At13_0", "Taxonomy2015Ran"))
+        Assert.Equal(486L, Server.RowCount("At13_0", "Cost - Taxonomy-FY15"))
 
         ' 20.0.0 gets no step.
         Server.Prepare("At20_0", AddressOf UpdateDatabaseTo20_0_0)
