@@ -66,7 +66,7 @@ Partial Module DBPatches
         DBUpdatestring = DBUpdatestring & vbNewLine & "INSERT [dbo].[Cost - ProductOrActivityGroupFindAnnexure] ([ID], [GroupCode], [NameOfProduct], [CETA]) VALUES (14, N'1014', N'Spices - processed or unprocessed', N'0903 to 0910')"
         ' The rows' text is stored exactly as written here. The file does not validate or
         ' normalise the CETA values.
-        DBUpdatestring = DBUpdatestring & vbNewLine & "INSERT [dbo].[Cost - ProductOrActivityGroupFindAnnexure] ([ID], [GroupCode], [NameOfProduct], [CETA]) VALUES (15, N'1015', N'Cereals, Flour and Product of Cereals', N'10011109 to 1008; 1101 to')"
+        DBUpdatestring = DBUpdatestring & vbNewLine & "INSERT [dbo].[Cost - ProductOrActivityGroupFindAnnexure] ([ID], [GroupCode], [NameOfProduct], [CETA]) VALUES (15, N'1015', N'Cereals, Flour and Product of Cereals', N'1001 to 1008; 1101 to 1109')"
         DBUpdatestring = DBUpdatestring & vbNewLine & "INSERT [dbo].[Cost - ProductOrActivityGroupFindAnnexure] ([ID], [GroupCode], [NameOfProduct], [CETA]) VALUES (16, N'1016', N'Oil Seeds and Products of Oil Seeds', N'1201 to 1208')"
         DBUpdatestring = DBUpdatestring & vbNewLine & "INSERT [dbo].[Cost - ProductOrActivityGroupFindAnnexure] ([ID], [GroupCode], [NameOfProduct], [CETA]) VALUES (17, N'1017', N'Other Seeds and Plants', N'1209 to 1214')"
         DBUpdatestring = DBUpdatestring & vbNewLine & "INSERT [dbo].[Cost - ProductOrActivityGroupFindAnnexure] ([ID], [GroupCode], [NameOfProduct], [CETA]) VALUES (18, N'1018', N'Vegetable Saps or Products', N'1301 to 1302; 1401; 1404')"

@@ -26,6 +26,8 @@ Public Class UpdateTests
         Assert.Equal(503L, Server.RowCount("NewDatabase", "Cost - ElementNameWithSchedule"))
         Assert.Equal(266L, Server.RowCount("NewDatabase", "Cost - ProductOrActivityGroupFindAnnexure2015"))
         Assert.Equal(486L, Server.RowCount("NewDatabase", "Cost - Taxonomy-FY15"))
+        Assert.Equal("Retail trade of chemical and pharmaceutical products", Server.Query("NewDatabase", "Select [NameOfProduct] From [Cost - ProductOrActivityGroupFindAnnexure2015] Where [GroupCode] = '9007'")(0))
+        Assert.Equal("1001 to 1008; 1101 to 1109", Server.Query("NewDatabase", "Select [CETA] From [Cost - ProductOrActivityGroupFindAnnexure] Where [GroupCode] = '1015'")(0))
     End Sub
 
     <Fact>
