@@ -36,9 +36,9 @@ Partial Module DBPatches
                     res = Split(strConnectionString, ";")
                     Dim i As Integer
                     For i = 0 To res.length - 1
-                        ' The match is on the whole trimmed segment, ignoring case, so different
-                        ' spacing around "=" leaves the catalog unchanged.
-                        If UCase(Trim(res(i))) = UCase(Trim("Initial Catalog =TaxPro XBRL 2012")) Then
+                        ' The key and the value are each trimmed and matched ignoring case, so any
+                        ' spacing around "=" matches.
+                        If UCase(Trim(Split(res(i), "=")(0)) & "=" & Trim(Mid(res(i), InStr(res(i), "=") + 1))) = UCase("Initial Catalog=TaxPro XBRL 2012") Then
                             res(i) = "Initial Catalog = master "
                             Exit For
                         End If

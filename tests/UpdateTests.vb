@@ -78,6 +78,20 @@ Public Class UpdateTests
     End Sub
 
     <Fact>
+    Public Sub ConnectToBackDatabaseOpensMasterInsteadOfTheCatalog()
+        strConnectionString = Server.ConnectionString("TaxPro XBRL 2012")
+        ConnectToBackDatabase = True
+        Try
+            ConnectToDatabase()
+            Assert.Equal("master", cnTpForms.Database)
+        Finally
+            cnTpForms.Close()
+            ConnectToBackDatabase = False
+            strConnectionString = ""
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub EncryptStringShiftsEachCharacterBy127AndDecryptStringUndoesIt()
         Const Plain As String = "Data Source=127.0.0.1;Password=xbrl"
 
