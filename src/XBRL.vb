@@ -1099,7 +1099,9 @@ Module XBRL
             ' The whole file is sent to the server as one batch. GO is a separator understood by
             ' client tools, not a T-SQL statement, so the file must not contain GO lines. The text
             ' is read as UTF-8 unless a byte-order mark says otherwise.
-            UpdateString = t.OpenText.ReadToEnd
+            Dim Reader As System.IO.StreamReader = t.OpenText
+            UpdateString = Reader.ReadToEnd
+            Reader.Close()
             DBUpdateCommand = New Data.SqlClient.SqlCommand(UpdateString, cnTpForms)
             DBUpdateCommand.CommandTimeout = 0
             ' No transaction wraps this call, so any statements the server completed before an
@@ -1129,7 +1131,9 @@ L1:
 
             sFilePath = Application.StartupPath & "\Taxonomy2016.sql"
             t = New System.IO.FileInfo(sFilePath)
-            UpdateString = t.OpenText.ReadToEnd
+            Dim Reader As System.IO.StreamReader = t.OpenText
+            UpdateString = Reader.ReadToEnd
+            Reader.Close()
             DBUpdateCommand = New Data.SqlClient.SqlCommand(UpdateString, cnTpForms)
             DBUpdateCommand.CommandTimeout = 0
             DBUpdateCommand.ExecuteNonQuery()
