@@ -42,7 +42,7 @@ Public Class UpdateTests
     End Sub
 
     <Fact>
-    Public Sub TaxonomyScriptsBesideTheProgramRunAtSteps15And16()
+    Public Sub TaxonomyScriptsBesideTheProgramRunAtSteps13And16()
         Server.StartProgram("Taxonomy", Taxonomy2015, Script2015, Taxonomy2016, Script2016)
 
         Assert.True(Server.Exists("Taxonomy", "Taxonomy2015Ran"))
