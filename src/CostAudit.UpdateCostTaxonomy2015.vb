@@ -31,8 +31,7 @@ Partial Module CostAudit
         ' Transaction, and nothing in this routine opens or commits one. In SQL Server's default
         ' autocommit mode each statement's changes therefore stand alone: a later failure does not
         ' bring back the dropped table or remove rows that are already in.
-        DBUpdateCommand = New SqlClient. _
-                    SqlCommand(DBUpdatestring, cnTpForms)
+        DBUpdateCommand = New SqlClient.SqlCommand(DBUpdatestring, cnTpForms)
         ' A CommandTimeout of 0 removes the client-side limit, so ADO.NET waits as long as the
         ' server takes. A drop or insert blocked by another session waits rather than timing out.
         ' With the usual 30-second limit a slow batch would raise a timeout, and the handler above
@@ -60,8 +59,7 @@ Partial Module CostAudit
         ' existing table with whatever columns it has. If the table is absent because both the
         ' drop and the create did nothing useful, every insert fails, and the handler skips each
         ' failure silently.
-        DBUpdateCommand = New SqlClient. _
-                    SqlCommand(DBUpdatestring, cnTpForms)
+        DBUpdateCommand = New SqlClient.SqlCommand(DBUpdatestring, cnTpForms)
         DBUpdateCommand.CommandTimeout = 0
         ' From here the table is empty. The five batches below are the only place its rows come
         ' from.
@@ -173,8 +171,7 @@ Partial Module CostAudit
         ' Sends batch 1 through a fresh command. If the batch is rejected as a whole, for example
         ' for a parse error anywhere in its 101 statements, none of its rows are added, and the
         ' later batches still run.
-        DBUpdateCommand = New SqlClient. _
-                    SqlCommand(DBUpdatestring, cnTpForms)
+        DBUpdateCommand = New SqlClient.SqlCommand(DBUpdatestring, cnTpForms)
         DBUpdateCommand.CommandTimeout = 0
         ' If this batch fails, IDs 1 to 101 are missing while IDs 102 to 486 may still load. The
         ' symptom is a table that starts at ID 102, not an error. The headings and
@@ -287,8 +284,7 @@ Partial Module CostAudit
         ' Sends batch 2 through a fresh command. Its success does not depend on batch 1 having
         ' succeeded, because each batch only inserts literal rows and none reads back what an
         ' earlier batch wrote.
-        DBUpdateCommand = New SqlClient. _
-                    SqlCommand(DBUpdatestring, cnTpForms)
+        DBUpdateCommand = New SqlClient.SqlCommand(DBUpdatestring, cnTpForms)
         DBUpdateCommand.CommandTimeout = 0
         ' If this batch fails, IDs 102 to 202 are missing. These include the per-unit cost
         ' decimals (102 to 109), the date elements (118 to 123), most of the dimensional Table and
@@ -401,8 +397,7 @@ Partial Module CostAudit
 
 
         ' Sends batch 3 through a fresh command.
-        DBUpdateCommand = New SqlClient. _
-                    SqlCommand(DBUpdatestring, cnTpForms)
+        DBUpdateCommand = New SqlClient.SqlCommand(DBUpdatestring, cnTpForms)
         DBUpdateCommand.CommandTimeout = 0
         ' If this batch fails, IDs 203 to 303 are missing. These include the rounding list (236),
         ' the sector list (220), the material-nature list (260), and the company, auditor and
@@ -513,8 +508,7 @@ Partial Module CostAudit
 "INSERT [dbo].[Cost - Taxonomy-FY15] ([ID], [Prefix], [ElementName], [Abstract], [DataType], [SubstitutionGroup], [BalanceType], [PeriodType], [Nillable], [Enumeration]) VALUES (403, N'in-cost', N'DisclosureRegardingAvailabilityOfInformationAsPerCompaniesAct2013Explanatory', N'FALSE', N'nonnum:textBlockItemType', N'xbrli:item', N'', N'duration', N'TRUE', N'')" & vbCrLf & _
 "INSERT [dbo].[Cost - Taxonomy-FY15] ([ID], [Prefix], [ElementName], [Abstract], [DataType], [SubstitutionGroup], [BalanceType], [PeriodType], [Nillable], [Enumeration]) VALUES (404, N'in-cost', N'DetailsOfManufacturedProductOrServiceAbstract', N'TRUE', N'xbrli:stringItemType', N'xbrli:item', N'', N'duration', N'TRUE', N'')"
         ' Sends batch 4 through a fresh command.
-        DBUpdateCommand = New SqlClient. _
-                   SqlCommand(DBUpdatestring, cnTpForms)
+        DBUpdateCommand = New SqlClient.SqlCommand(DBUpdatestring, cnTpForms)
         DBUpdateCommand.CommandTimeout = 0
         ' If this batch fails, IDs 304 to 404 are missing. These include the indirect-tax Table
         ' and Axis rows (347 to 354), the boolean flags 372 to 375, and the service quantity
@@ -606,8 +600,7 @@ Partial Module CostAudit
 "INSERT [dbo].[Cost - Taxonomy-FY15] ([ID], [Prefix], [ElementName], [Abstract], [DataType], [SubstitutionGroup], [BalanceType], [PeriodType], [Nillable], [Enumeration]) VALUES (486, N'in-cost', N'OperatingIncomesOfCompany', N'FALSE', N'xbrli:monetaryItemType', N'xbrli:item', N'credit', N'duration', N'TRUE', N'')"
 
         ' Sends the last batch through a fresh command.
-        DBUpdateCommand = New SqlClient. _
-                    SqlCommand(DBUpdatestring, cnTpForms)
+        DBUpdateCommand = New SqlClient.SqlCommand(DBUpdatestring, cnTpForms)
         DBUpdateCommand.CommandTimeout = 0
         ' If this batch fails, IDs 405 to 486 are missing. These include the product-or-activity
         ' group Table and Axis rows (450, 451), the compliance-report elements (457 to 468, 479 to
