@@ -9,7 +9,7 @@ Partial Module CostAudit
     ''' connection, and under the error mode set below every step then fails in turn with nothing
     ''' reported, so the table is left as it was.
     ''' </summary>
-    Sub UpdateCostTaxoNomy2015()
+    Sub UpdateCostTaxonomy2015()
         ' On Error Resume Next sends every failing statement straight on to the next one, and no
         ' error reaches the caller. This is what lets the first run on a database without the
         ' table get past the DROP, which SQL Server rejects when the table does not exist. It also

@@ -40,7 +40,7 @@ Module Startup
             If IsAbove(15, 1) Then
                 UpdateDatabaseTo15_1_0()
                 ProductCodeData2015New()
-                UpdateCostTaxoNomy2015()
+                UpdateCostTaxonomy2015()
             End If
             If IsAbove(15, 2) Then UpdateDatabaseTo15_2_0()
             If IsAbove(15, 3) Then UpdateDatabaseTo15_3_0()
