@@ -1,6 +1,6 @@
 ''' <summary>
-''' Each job through the built program started as README says, against the SQL Server stand-in; each
-''' test on catalogs of its own.
+''' Runs the built program as README starts it, against the SQL Server stand-in; each test on catalogs
+''' of its own.
 ''' </summary>
 Public Class UpdateTests
     Implements IClassFixture(Of StandIn)
