@@ -695,7 +695,7 @@ Partial Module CostAudit
         DBUpdateCommand.ExecuteNonQuery()
 
         '-------------------------------------------------------
-        ' Databse Version
+        ' Database Version
         '-------------------------------------------------------
         DBUpdatestring = "Delete From [DatabaseVersion] "
         ' The Delete and the Insert go to the server as one batch on one command. When both
